@@ -29,6 +29,8 @@ Public Class Form1
 
         initialize()
         load_mem_file()
+        ' Quitting from form8 has closed this form: nothing more is shown.
+        If Me.IsDisposed Then Exit Sub
 
         Me.TopMost = True
 

@@ -102,8 +102,8 @@ Public Class form3
             AppPath = AppPath & "\"
         End If
 
-        ' The loop repeats until the user cancels or picks a file whose path differs from AppPath
-        ' & "tlwin4.tl4" by exact string comparison.
+        ' The loop repeats until the user cancels or picks a file other than the program's own
+        ' tlwin4.tl4; GetFullPath brings both paths to the same separators before they are compared.
         Do While True
             If guest_mem_file = "" Then
                 ofd.FileName = ""
@@ -129,7 +129,7 @@ Public Class form3
                 Exit Sub
             End If
 
-            If ofd.FileName = AppPath & "tlwin4.tl4" Then
+            If IO.Path.GetFullPath(ofd.FileName) = IO.Path.GetFullPath(AppPath & "tlwin4.tl4") Then
                 MessageBox.Show(AppPath & "tlwin4.tl4 は自分自身の記録ファイルです", "4x4 TileGame", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Else
                 Exit Do

@@ -1,0 +1,30 @@
+Public Class SearchTests
+
+    <Fact>
+    Public Sub ComputerWinsInOneOrStopsWhitesWinInOne()
+        NewPosition("B---", "B---", "B---", "-W--")
+        Form1.auto_comp(0)
+        Assert.Equal((4, 1), (mm_pos, nn_pos))
+
+        ' White wins next at (1,4), (2,4) or (3,4); only blue at (3,3) stops all three, by taking (2,3).
+        NewPosition("--B-", "WWW-", "----", "----")
+        Form1.auto_comp(0)
+        Assert.Equal((3, 3), (mm_pos, nn_pos))
+    End Sub
+
+    <Fact>
+    Public Sub FullSearchLearnsAnUnknownShapeThatMemorySearchThenFinds()
+        NewPosition("----", "W-B-", "----", "--W-")
+        Form1.auto_comp(0)
+
+        Assert.Equal(1, mem_count)
+        Assert.Contains("新データ追加", Form2.RichTextBox1.Text)
+        ' Stored with the columns mirrored: the filled cells (2,1) (2,3) (4,3) and the cells where
+        ' blue loses within six plies, (1,2) (1,3) (1,4) (3,1) (4,1).
+        Assert.Equal(&B1110010100010101, mem_inhibit(0))
+
+        memory_search()
+        Assert.Equal(0, mem_equal)
+        Assert.Contains((mm_pos, nn_pos), {(1, 1), (2, 2), (2, 4), (3, 2), (3, 3), (3, 4), (4, 2), (4, 4)})
+    End Sub
+End Class
