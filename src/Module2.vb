@@ -17,9 +17,11 @@ Module Module2_判定処理
         Next mm
     End Sub
 
+    ''' <summary>
+    ''' Picks one of the empty cells that the caller's count_space listed.
+    ''' </summary>
     Public Sub get_random_pos() '空所にランダムに打つ
         Dim x As Integer
-        count_space()
         x = Int(Rnd() * zero_count)
         mm_pos = chgmm(x)
         nn_pos = chgnn(x)

@@ -13,6 +13,20 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub AlwaysRandomOpensOnAnyCellWithoutSearching()
+        Dim opened As New HashSet(Of (Integer, Integer))
+        For i = 1 To 40
+            NewPosition("----", "----", "----", "----")
+            alwaysRandom = True
+            Form1.auto_comp(0)
+            opened.Add((mm_pos, nn_pos))
+        Next
+        Assert.Equal(0, mem_count)
+        Assert.All(opened, Sub(cell) Assert.Equal({True, True}, {cell.Item1 >= 1 And cell.Item1 <= 4, cell.Item2 >= 1 And cell.Item2 <= 4}))
+        Assert.True(opened.Count > 1)
+    End Sub
+
+    <Fact>
     Public Sub FullSearchLearnsAnUnknownShapeThatMemorySearchThenFinds()
         NewPosition("----", "W-B-", "----", "--W-")
         Form1.auto_comp(0)
