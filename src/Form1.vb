@@ -310,12 +310,14 @@ COMP_TURN:
                 mm_pos = 0
                 nn_pos = 0
 
-                ' Starters alternate on replay. If the computer started, the human starts next via
-                ' LOOP1. Otherwise control falls through to LOOP2 and the computer moves first.
+                ' Starters alternate on replay. If the computer started, the human starts next and
+                ' the handler waits for the click. Otherwise control falls through to LOOP2 and the
+                ' computer moves first.
                 If starter_flag = 2 Then
                     starter_flag = 1
                     human_or_comp = 1
-                    GoTo LOOP1
+                    draw_message("　　　　あなたの番です", "")
+                    Exit Sub
                 End If
 
                 starter_flag = 2
@@ -461,7 +463,8 @@ LOOP2:
                     If starter_flag = 2 Then
                         starter_flag = 1
                         human_or_comp = 1
-                        GoTo LOOP1
+                        draw_message("　　　　あなたの番です", "")
+                        Exit Sub
                     Else
                         starter_flag = 2
                         human_or_comp = 2

@@ -80,10 +80,10 @@ Friend Module Module1_変数設定_初期化
     Public best_count As Integer   'より良い手の数
     Public examine_flag As Integer '調べたか
     Public inh_matrix(BOARD_SIZE, BOARD_SIZE) As Integer
-    Public mem_pattern(MAXDATA) As Integer
+    Public mem_pattern(MAXDATA) As Long
     Public mem_inhibit(MAXDATA) As Integer
     Public mem_winhit(MAXDATA) As Integer
-    Public guest_mem_pattern(MAXDATA) As Integer
+    Public guest_mem_pattern(MAXDATA) As Long
     Public guest_mem_inhibit(MAXDATA) As Integer
     Public guest_mem_winhit(MAXDATA) As Integer
     Public guest_game_count As Integer    '一般用の対戦数

@@ -118,9 +118,11 @@ Module Module3
                         Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
                         g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
                         g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                        pen.Dispose()
                         pen = New Pen(Color.FromArgb(162, 162, 162))
                         g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
                         g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                        pen.Dispose()
 
                     Case 2
                         g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
@@ -129,15 +131,21 @@ Module Module3
                         Dim pen As Pen = New Pen(Color.FromArgb(16, 36, 166))
                         g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
                         g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                        pen.Dispose()
                         pen = New Pen(Color.FromArgb(13, 29, 139))
                         g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
                         g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                        pen.Dispose()
                 End Select
             Next
         Next
         brush1.Dispose()
         brush2.Dispose()
         brush5.Dispose()
+        brush3.Dispose()
+        brush6.Dispose()
+        brush8.Dispose()
+        brush9.Dispose()
         Form1.PictureBox1.Enabled = False
         Form1.PictureBox1.Enabled = True
     End Sub
@@ -511,6 +519,7 @@ Module Module3
                 Form1.picX15.BackColor = Color.White
                 Form1.picX16.BackColor = Color.White
             Case 5
+                Form1.pnlTimeScal.Visible = True
                 Form1.picX01.BackColor = Color.FromArgb(17, 39, 176)
                 Form1.picX02.BackColor = Color.FromArgb(17, 39, 176)
                 Form1.picX03.BackColor = Color.FromArgb(17, 39, 176)

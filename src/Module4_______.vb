@@ -89,8 +89,9 @@ Module Module4_ファイル操作
             End If
             initialize()
         Else
+            Dim fileRead As StreamReader = Nothing
             Try
-                Dim fileRead As New StreamReader(mem_file_path, System.Text.Encoding.Default)
+                fileRead = New StreamReader(mem_file_path, System.Text.Encoding.Default)
 
                 'データ部を読み込み
                 str1 = fileRead.ReadLine().ToString
@@ -141,7 +142,7 @@ Module Module4_ファイル操作
                         ' resets everything.
                         Dim ruu As Integer = InStr(str1, " ")
                         Dim ruu2 As Integer = InStr(ruu + 1, str1, " ")
-                        mem_pattern(i) = Val("&h" + Left(str1, ruu - 1))
+                        mem_pattern(i) = CLng("&h" + Left(str1, ruu - 1))
                         mem_inhibit(i) = Val("&h" + Mid(str1, ruu + 1, ruu2 - ruu))
                         mem_winhit(i) = Val(Mid(str1, ruu2 + 1))
                     Next
@@ -168,6 +169,7 @@ Module Module4_ファイル操作
                 draw_board_all()
                 draw_message("", "")
             Catch
+                If fileRead IsNot Nothing Then fileRead.Close()
                 System.Windows.Forms.MessageBox.Show("記録ファイルに異常があります。設定を初期化します", "TileGame", _
                 System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                 initialize()
@@ -210,9 +212,10 @@ Module Module4_ファイル操作
             ' The caller reads the result from returnYesNo: 1 means loaded, 2 means rejected.
             returnYesNo = 2
         Else
+            Dim fileRead As StreamReader = Nothing
             Try
                 Dim str1 As String
-                Dim fileRead As New StreamReader(mem_file_path, System.Text.Encoding.Default)
+                fileRead = New StreamReader(mem_file_path, System.Text.Encoding.Default)
 
                 'データ部を読み込み
                 str1 = fileRead.ReadLine().ToString
@@ -243,7 +246,7 @@ Module Module4_ファイル操作
                         str1 = fileRead.ReadLine().ToString
                         Dim ruu As Integer = InStr(str1, " ")
                         Dim ruu2 As Integer = InStr(ruu + 1, str1, " ")
-                        guest_mem_pattern(i) = Val("&h" + Left(str1, ruu - 1))
+                        guest_mem_pattern(i) = CLng("&h" + Left(str1, ruu - 1))
                         guest_mem_inhibit(i) = Val("&h" + Mid(str1, ruu + 1, ruu2 - ruu))
                         guest_mem_winhit(i) = Val(Mid(str1, ruu2 + 1))
                     Next
@@ -251,6 +254,7 @@ Module Module4_ファイル操作
                 returnYesNo = 1
                 fileRead.Close()
             Catch
+                If fileRead IsNot Nothing Then fileRead.Close()
                 System.Windows.Forms.MessageBox.Show("記録ファイルに異常があります", "4x4 TileGame", _
                     System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                 returnYesNo = 2

@@ -96,9 +96,10 @@ Module Module6_記憶処理
                     For i = 0 To mem_count - 1
                         If pattern_num = mem_pattern(i) Then
                             rev_pattern(m, n) = 1
-                            ' -1 is the all-blocked mask for the side to move. Leaving the
-                            ' opponent in this shape means the opponent must lose.
-                            If mem_inhibit(i) = -1 Then '必勝の形
+                            ' All 16 bits set (-1 as read from the file, 65535 as self_examine
+                            ' builds it) is the all-blocked mask for the side to move. Leaving
+                            ' the opponent in this shape means the opponent must lose.
+                            If (mem_inhibit(i) And &HFFFF) = &HFFFF Then '必勝の形
                                 Dim tmp As Integer
                                 ' The search ran on a transposed board, so row and column are
                                 ' swapped back before the move is used.
@@ -258,7 +259,7 @@ Module Module6_記憶処理
 
     Public Sub self_examine()
         Dim a As Integer
-        Dim b As Integer
+        Dim b As Long
         Dim c As Integer
         Dim d As Integer
         Dim e As Integer

@@ -240,7 +240,7 @@ Public Class form3
         win_count_comp = 0
         renshou_count = 0
         win_count_auto1 = 0
-        win_count_auto1 = 0
+        win_count_auto2 = 0
 
         coloringNum = 6
         addLogData("")

@@ -7,7 +7,7 @@ Public Class RecordAndWindowTests
         initialize()
         game_count = 5 : win_count_human = 2 : win_count_comp = 3 : mem_count = 2
         mem_pattern(0) = &H1A2B3C : mem_inhibit(0) = &H4A21 : mem_winhit(0) = -7
-        mem_pattern(1) = &H55 : mem_inhibit(1) = ALL_INHIBIT : mem_winhit(1) = 12
+        mem_pattern(1) = &HA0000055L : mem_inhibit(1) = ALL_INHIBIT : mem_winhit(1) = 12
         save_mem_file()
 
         load_guest_mem_file(mem_file_path)
@@ -16,6 +16,50 @@ Public Class RecordAndWindowTests
         Assert.Equal({5, 2, 3, 2}, {guest_game_count, guest_win_count_human, guest_win_count_comp, guest_mem_count})
         For i = 0 To 1
             Assert.Equal({mem_pattern(i), mem_inhibit(i), mem_winhit(i)}, {guest_mem_pattern(i), guest_mem_inhibit(i), guest_mem_winhit(i)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ADamagedRecordIsReportedAndCanBeWrittenAgain()
+        IO.File.WriteAllLines(IO.Path.Combine(GetAppPath(), FILENAME),
+                              {"memory file for TLWIN4", "0", "1", "0", "0", "0", "0", "0", "True", "1", "False", "", "", "damaged", "end of list"})
+        Assert.Equal({"MessageBoxForm"}, Answering(Function(f) f.AcceptButton, Sub() load_mem_file()))
+        Assert.Equal(0, mem_count)
+        save_mem_file()
+    End Sub
+
+    <Fact>
+    Public Sub ResettingTheMatchRecordClearsEveryCounter()
+        Dim yes = Function(f As Form) If(TypeOf f Is Form4, DirectCast(f, Form4).Button1, f.AcceptButton)
+        initialize()
+        game_count = 9 : win_count_human = 4 : win_count_comp = 5 : renshou_count = -2
+        win_count_auto1 = 3 : win_count_auto2 = 6
+        Dim settings As New form3
+        settings.Show()
+        Answering(yes, Sub() settings.btnReset.PerformClick())
+        Assert.Equal({0, 0, 0, 0, 0, 0}, {game_count, win_count_human, win_count_comp, renshou_count, win_count_auto1, win_count_auto2})
+    End Sub
+
+    <Fact>
+    Public Sub ReplayAfterAGameTheComputerStartedWaitsForTheHumansClick()
+        Dim onMouseDown = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' The computer starts; the board is then set so that a white tile at (1,1) either wins or
+        ' lets blue win at (1,2). The cursor stays on (1,1) while the replay is answered.
+        For Each rows In {({"-WWW", "----", "----", "---B"}), ({"----", "B---", "B---", "B---"})}
+            initialize()
+            save_mem_file()
+            Dim main = Form1
+            Answering(Function(f) If(TypeOf f Is Form5, DirectCast(f, Form5).btnContinue, DirectCast(f, Form4).Button2), Sub() main.Show())
+            NewPosition(rows)
+            turn_count = 1
+            Cursor.Position = main.PictureBox1.PointToScreen(New Drawing.Point(100, 100))
+            Dim asked = Answering(Function(f) DirectCast(f, Form4).Button1,
+                                  Sub() onMouseDown.Invoke(main.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0)}))
+            Assert.Single(asked)
+            Assert.Equal("----/----/----/----", BoardText())
+            Assert.Equal(0, turn_count)
+            Assert.StartsWith("　　　　あなたの番です", main.lblMessage1.Text)
+            main.btnEnd.PerformClick()
         Next
     End Sub
 

@@ -40,5 +40,30 @@ Public Class SearchTests
         memory_search()
         Assert.Equal(0, mem_equal)
         Assert.Contains((mm_pos, nn_pos), {(1, 1), (2, 2), (2, 4), (3, 2), (3, 3), (3, 4), (4, 2), (4, 4)})
+
+        ' Blue on all four corners gives a key above the Integer range; it is learned and reviewed.
+        NewPosition("B--B", "-W-W", "-W--", "B--B")
+        Form1.auto_comp(0)
+        Assert.Equal(1, mem_count)
+        Assert.Equal(pattern_num, mem_pattern(0))
+        Assert.True(pattern_num > Integer.MaxValue)
+        Dim learned = mem_inhibit(0)
+        self_examine()
+        Assert.NotEqual(learned, mem_inhibit(0))
+    End Sub
+
+    <Fact>
+    Public Sub ReverseSearchMovesIntoAShapeThatSelfExamineFoundLost()
+        ' The shape white faces after blue takes (1,1), with one free cell that self_examine blocks.
+        NewPosition("W---", "----", "----", "----")
+        regulation()
+        mem_pattern(0) = pattern_num : mem_inhibit(0) = &HFFFE : mem_count = 1
+        hit_count = 1 : hit_mem_num(0) = 0 : hit_inh_pos(0) = 16
+        self_examine()
+
+        NewPosition("----", "----", "----", "----")
+        mem_count = 1
+        reverse_search()
+        Assert.Equal((1, 1), (mm_pos, nn_pos))
     End Sub
 End Class
