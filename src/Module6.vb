@@ -1,8 +1,6 @@
 Module Module6_記憶処理
 
     Public Sub memory_search() '記憶装置検索
-        Dim a As Integer
-        Dim b As Integer
         regulation()
         If mem_count <> 0 Then
             For i = 0 To mem_count - 1
@@ -165,7 +163,6 @@ Module Module6_記憶処理
     ''' The player who moved first decides which list holds which result.
     ''' </summary>
     Public Sub set_mem_winhit() '勝っていたらメモリに勝ちを記録、負けていたら負けを記録
-        Dim m As Integer
         If comp1_or_comp2 = 1 Then '自分が最初
             If hit_count > 0 Then
                 coloringNum = 7
@@ -216,7 +213,6 @@ Module Module6_記憶処理
     ''' recorded as losing moves.
     ''' </summary>
     Public Sub set_mem_winhit_xx() '勝っていたらメモリに勝ちを記録、負けていたら負けを記録
-        Dim m As Integer
         If comp1_or_comp2 = 1 Then '自分が最初
             If tmp_hit_count > 0 Then
                 coloringNum = 5
@@ -261,7 +257,6 @@ Module Module6_記憶処理
         Dim a As Integer
         Dim b As Long
         Dim c As Integer
-        Dim d As Integer
         Dim e As Integer
         Dim f As Integer
         Dim i As Integer
@@ -397,7 +392,6 @@ Module Module6_記憶処理
         Dim x As Integer
         Dim y As Integer
         Dim a As Integer
-        Dim b As Integer
         Dim c As Integer
         a = mem_winhit(mem_equal)
 
@@ -629,7 +623,6 @@ Module Module6_記憶処理
         Dim n As Integer
         Dim i As Integer
         Dim j As Integer
-        Dim k As Integer
         Dim x As Integer
         Dim y(4, 4) As Integer
         If examine_flag = 1 Then
@@ -724,8 +717,6 @@ Module Module6_記憶処理
 
     Public Sub super_memory_search() '記憶装置検索
         Dim a As Integer
-        Dim b As Integer
-        Dim c As Integer
         regulation()
         If mem_count = 0 Then Exit Sub
         For a = 0 To mem_count - 1
