@@ -17,7 +17,7 @@ Module Module4_ファイル操作
             path = path + "\"
         End If
         '
-        mem_file_path = path + "tlwin4.tl4"
+        mem_file_path = path + FILENAME
         ' The file is overwritten, not appended to, in the system ANSI code page; the loaders read
         ' it back with the same encoding.
         Dim fileWrite As New StreamWriter(mem_file_path, False, System.Text.Encoding.Default)
@@ -26,7 +26,7 @@ Module Module4_ファイル操作
         addLogData("データ書き込み中")
         writing_flag = 1
         '
-        fileWrite.WriteLine("memory file for TLWIN4")
+        fileWrite.WriteLine(ID_STRING)
         ' The line order here must match the loaders: seven counters, showLog, searchDepth,
         ' alwaysRandom, two blank lines, the entries, then "end of list".
         fileWrite.WriteLine(game_count)
@@ -77,7 +77,7 @@ Module Module4_ファイル操作
             path = path + "\"
         End If
         '
-        mem_file_path = path + "tlwin4.tl4"
+        mem_file_path = path + FILENAME
         ' Dir returns an empty string when the file does not exist.
         If Dir(mem_file_path) = "" Then
             draw_message("", "")
@@ -95,7 +95,7 @@ Module Module4_ファイル操作
 
                 'データ部を読み込み
                 str1 = fileRead.ReadLine().ToString
-                If str1 <> "memory file for TLWIN4" Then
+                If str1 <> ID_STRING Then
                     fileRead.Close()
                     System.Windows.Forms.MessageBox.Show("4x4 TileGame の記録ファイルではありません。設定を初期化します", "TileGame", _
                     System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
@@ -160,7 +160,7 @@ Module Module4_ファイル操作
                 '
                 'データのバックアップ
                 '
-                System.IO.File.Copy(mem_file_path, (path + "tlwin4_backup.tl4"), True)
+                System.IO.File.Copy(mem_file_path, path + BACKUPNAME, True)
                 coloringNum = 6
                 addLogData("")
                 addLogData("データのバックアップファイルを保存")
@@ -219,7 +219,7 @@ Module Module4_ファイル操作
 
                 'データ部を読み込み
                 str1 = fileRead.ReadLine().ToString
-                If str1 <> "memory file for TLWIN4" Then
+                If str1 <> ID_STRING Then
                     fileRead.Close()
                     System.Windows.Forms.MessageBox.Show("4x4 TileGame の記録ファイルではありません", "4x4 TileGame", _
                     System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)

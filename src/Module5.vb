@@ -289,7 +289,7 @@ Module Module5_先読み処理
             End If
             get_inhibit()  '教える コンピュータは打たない
             mem_count = mem_count + 1
-            If mem_count > 100000 Then MsgBox("これ以上データを追加できません.再起動後、記録データの整理を行ってください")
+            If mem_count > MAXDATA Then MsgBox("これ以上データを追加できません.再起動後、記録データの整理を行ってください")
             ' mem_equal is the zero-based index of the new entry, and the log shows it plus 1.
             mem_equal = mem_count - 1
             mem_pattern(mem_equal) = pattern_num

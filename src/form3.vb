@@ -129,7 +129,7 @@ Public Class form3
                 Exit Sub
             End If
 
-            If IO.Path.GetFullPath(ofd.FileName) = IO.Path.GetFullPath(AppPath & "tlwin4.tl4") Then
+            If IO.Path.GetFullPath(ofd.FileName) = IO.Path.GetFullPath(AppPath & FILENAME) Then
                 MessageBox.Show(AppPath & "tlwin4.tl4 は自分自身の記録ファイルです", "4x4 TileGame", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Else
                 Exit Do
