@@ -511,7 +511,7 @@ LOOP2:
 
         ' On an empty board (16 blank cells) with alwaysRandom set, the opening is random and no
         ' search runs.
-        If zero_count = 16 And alwaysRandom = True Then
+        If zero_count = SIZE_SIZE And alwaysRandom = True Then
             Call get_random_pos()
             Call addLogData("[設定] により、ランダムに打つ")
             Exit Sub
@@ -550,7 +550,7 @@ LOOP2:
         Call addLogData(" >逆探索;")
         count_space()
         ' The reverse search is skipped on an empty board.
-        If zero_count = 16 Then
+        If zero_count = SIZE_SIZE Then
         Else
             Call reverse_search()
             If mm_pos > 0 And nn_pos > 0 Then GoTo LOOP1

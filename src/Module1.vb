@@ -53,7 +53,7 @@ Friend Module Module1_変数設定_初期化
     ''' <summary>
     ''' Indexed by the number of empty squares, 1 To 16; set_max_depth_list never writes index 0.
     ''' </summary>
-    Public max_depth_list(16) As Integer '探索深度の限界
+    Public max_depth_list(SIZE_SIZE) As Integer '探索深度の限界
     Public judge1 As Integer        '過去のデータ検索用フラグ(1または0)
     Public judge9 As Integer        '右下対象なデータ検索用フラグ（対象だったら9）
     Public buffer As String         'イベントのデータ保存
@@ -69,13 +69,13 @@ Friend Module Module1_変数設定_初期化
     Public mem_equal As Integer    'パターンは一致しているのか？
     Public mem_count As Integer    'メモリーファイルの登録数
     Public ptn_type As Integer     'どのパターンで勝ったか
-    Public ok_mm(16) As Integer          'OKなｘのパターン
-    Public ok_nn(16) As Integer          'OKなｙのパターン
+    Public ok_mm(SIZE_SIZE) As Integer   'OKなｘのパターン
+    Public ok_nn(SIZE_SIZE) As Integer   'OKなｙのパターン
     Public inhibit_num As Integer  '拡張４ｘ４のどこに石を置ける？
     Public inh_count As Integer    '何か所置けるか？
     Public ok_count As Integer     '置けると判定された数
-    Public best_mm(16) As Integer        'より良いｘパターンたち
-    Public best_nn(16) As Integer        'より良いｙパターンたち
+    Public best_mm(SIZE_SIZE) As Integer 'より良いｘパターンたち
+    Public best_nn(SIZE_SIZE) As Integer 'より良いｙパターンたち
     Public best_value As Integer   '今までで最善の数
     Public best_count As Integer   'より良い手の数
     Public examine_flag As Integer '調べたか
@@ -155,7 +155,7 @@ Friend Module Module1_変数設定_初期化
     ''' レベルの初期設定
     ''' </summary>
     ''' <remarks></remarks>
-    Public level_list(4, 16) As Integer
+    Public level_list(4, SIZE_SIZE) As Integer
     '思考ルーチンレベル設定（一行４項目）
     Public Sub initialize()
         ' Resets the session counters and flags, fills the four depth tables, selects level 1 and

@@ -344,7 +344,7 @@ Module Module6_記憶処理
                         s = s & inh_pos.ToString & " "
                         old_inhibit = inh_pos
                     End If
-                    mem_inhibit(c) = mem_inhibit(c) Or (2 ^ (16 - inh_pos))
+                    mem_inhibit(c) = mem_inhibit(c) Or (2 ^ (SIZE_SIZE - inh_pos))
                 End If
             Next
             addLogData("　追加禁止点 " & s)
@@ -400,7 +400,7 @@ Module Module6_記憶処理
 
         If a > 0 Or (a <> 0 And auto_type = 1 And tmp_auto_type = 1) Then '前回勝っていたら
 
-            Dim bit = 2 ^ (16 - Math.Abs(a))
+            Dim bit = 2 ^ (SIZE_SIZE - Math.Abs(a))
             If (inhibit_num And bit) = 0 Then '前回と同じ手が禁止点でなければ、その手にする。
                 ' Index 7, or -7, gives row 2, column 3.
                 mm_pos = Int((Math.Abs(a) - 1) / 4) + 1
@@ -477,8 +477,8 @@ Module Module6_記憶処理
     ''' </summary>
     Public Sub get_ok_count() '空所数、空所位置取得
         ok_count = 0
-        For i = 1 To 16
-            If (inhibit_num And 2 ^ (16 - i)) = 0 Then
+        For i = 1 To SIZE_SIZE
+            If (inhibit_num And 2 ^ (SIZE_SIZE - i)) = 0 Then
                 ok_mm(ok_count) = Int((i - 1) / 4) + 1
                 ok_nn(ok_count) = (i - 1) Mod 4 + 1
                 ok_count = ok_count + 1
@@ -558,7 +558,7 @@ Module Module6_記憶処理
         ' Cell index is 4*(row-1)+col, from 1 to 16, and its bit is 2^(16-index). Row 2, column 3
         ' gives index 7 and bit 512.
         n = 4 * (mm_pos - 1) + nn_pos
-        inhibit_num = inhibit_num Or (2 ^ (16 - n))
+        inhibit_num = inhibit_num Or (2 ^ (SIZE_SIZE - n))
     End Sub
 
 
