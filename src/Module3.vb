@@ -54,18 +54,18 @@ Module Module3
                 ' 6 px up and left, to (68, 68). The 50×50 inner fill at (74, 74) leaves a 6 px
                 ' lighter rim on the face's top and left. Cells are 62 apart, so the next face
                 ' begins at 130, exactly where this shadow ends.
-                g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                g.FillRectangle(brush2, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                g.FillRectangle(brush3, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
                 ' These two-pixel lines run down the face's right edge (x = 124 and 125 for i = 1)
                 ' and along its bottom edge. They give the raised bevel; the same four lines recur
                 ' for every tile drawn in this module.
-                g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(162, 162, 162))
-                g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
             Next
         Next
 
@@ -73,15 +73,15 @@ Module Module3
         ' reverse of the first loop.
         For i = 1 To 4
             For j = 0 To 5 Step 5
-                g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                g.FillRectangle(brush5, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                g.FillRectangle(brush6, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 Dim pen As Pen = New Pen(Color.FromArgb(16, 36, 166))
-                g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(13, 29, 139))
-                g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
             Next
         Next
 
@@ -109,32 +109,32 @@ Module Module3
                         ' For i = j = 1 that is 68..130, which spans both the face (68..124) and
                         ' the shadow (74..130). A tile that has just been removed therefore leaves
                         ' nothing behind. Only then is the 56×56 well drawn.
-                        g.FillRectangle(brush1, 62 * i + 12 - 6, 62 * j + 12 - 6, 62, 62)
-                        g.FillRectangle(brush9, 62 * i + 12, 62 * j + 12, 56, 56)
+                        g.FillRectangle(brush1, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_STEP, TILE_STEP)
+                        g.FillRectangle(brush9, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                     Case 1
-                        g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                        g.FillRectangle(brush2, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                        g.FillRectangle(brush3, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                        g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                        g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                        g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                         Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                         pen.Dispose()
                         pen = New Pen(Color.FromArgb(162, 162, 162))
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
                         pen.Dispose()
 
                     Case 2
-                        g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                        g.FillRectangle(brush5, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                        g.FillRectangle(brush6, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                        g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                        g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                        g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                         Dim pen As Pen = New Pen(Color.FromArgb(16, 36, 166))
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                         pen.Dispose()
                         pen = New Pen(Color.FromArgb(13, 29, 139))
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                        g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                        g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
                         pen.Dispose()
                 End Select
             Next
@@ -174,15 +174,15 @@ Module Module3
                         ' bd is read at indices 0 to 5 in both board dimensions here, so it must
                         ' be sized to hold the frame ring around the 4×4 board, not just 1 to 4.
                         If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= 4 And i = 0) Or (j >= 1 And j <= 4 And i = 5) Then
-                            g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                            g.FillRectangle(brush2, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                            g.FillRectangle(brush3, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                            g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                             Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                             pen = New Pen(Color.FromArgb(162, 162, 162))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
                         End If
                     Next
                 Next
@@ -196,15 +196,15 @@ Module Module3
                 For j = 0 To 5
                     For i = 0 To 5
                         If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= 4 And i = 0) Or (j >= 1 And j <= 4 And i = 5) Then
-                            g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                            g.FillRectangle(brush5, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                            g.FillRectangle(brush6, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                            g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                             Dim pen As Pen = New Pen(Color.FromArgb(16, 36, 166))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                             pen = New Pen(Color.FromArgb(13, 29, 139))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
 
                         End If
                     Next
@@ -217,15 +217,15 @@ Module Module3
                 For j = 0 To 5
                     For i = 0 To 5
                         If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= 4 And j = 0) Or (i >= 1 And i <= 4 And j = 5) Then
-                            g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                            g.FillRectangle(brush5, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                            g.FillRectangle(brush6, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                            g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                             Dim pen As Pen = New Pen(Color.FromArgb(16, 36, 166))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                             pen = New Pen(Color.FromArgb(13, 29, 139))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
 
                         End If
                     Next
@@ -235,15 +235,15 @@ Module Module3
                 For j = 0 To 5
                     For i = 0 To 5
                         If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= 4 And j = 0) Or (i >= 1 And i <= 4 And j = 5) Then
-                            g.FillRectangle(brush8, 62 * i + 12, 62 * j + 12, 56, 56)
-                            g.FillRectangle(brush2, 62 * i + 12 - 6, 62 * j + 12 - 6, 56, 56)
-                            g.FillRectangle(brush3, 62 * i + 12, 62 * j + 12, 56 - 6, 56 - 6)
+                            g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                            g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                             Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 1, 62 * i + 12 - 6 + 56, 62 * j + 12 - 6 + 56 + 1 - 1)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 2, 62 * i + 12 - 6 + 56 + 1, 62 * j + 12 - 6 + 56 + 2 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + 2, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                             pen = New Pen(Color.FromArgb(162, 162, 162))
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 1, 62 * j + 12 - 6 + 56, 62 * i + 12 - 6 + 56 + 1 - 1, 62 * j + 12 - 6 + 56)
-                            g.DrawLine(pen, 62 * i + 12 - 6 + 2, 62 * j + 12 - 6 + 56 + 1, 62 * i + 12 - 6 + 56 + 2 - 1, 62 * j + 12 - 6 + 56 + 1)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE)
+                            g.DrawLine(pen, TILE_STEP * i + LEFT_MERGIN - 6 + 2, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * i + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * j + TOP_MERGIN - 6 + TILE_SIZE + 1)
 
                         End If
                     Next
@@ -276,55 +276,55 @@ Module Module3
         ' tile keeps that colour until the board is drawn again.
         If humanOrComp = 1 Then
             For i = 1 To 3
-                g.FillRectangle(brush8, 62 * jj + 12, 62 * ii + 12, 56, 56)
-                g.FillRectangle(brush2, 62 * jj + 12 - 6, 62 * ii + 12 - 6, 56, 56)
-                g.FillRectangle(brush3, 62 * jj + 12, 62 * ii + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush2, TILE_STEP * jj + LEFT_MERGIN - 6, TILE_STEP * ii + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush3, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 Dim pen As Pen = New Pen(Color.FromArgb(221, 219, 219))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 1, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 2, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + 2, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(162, 162, 162))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 1, 62 * ii + 12 - 6 + 56, 62 * jj + 12 - 6 + 56 + 1 - 1, 62 * ii + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 2, 62 * ii + 12 - 6 + 56 + 1, 62 * jj + 12 - 6 + 56 + 2 - 1, 62 * ii + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 2, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1)
                 Form1.PictureBox1.Refresh()
 
                 System.Threading.Thread.Sleep(100)
 
-                g.FillRectangle(brush8, 62 * jj + 12, 62 * ii + 12, 56, 56)
-                g.FillRectangle(brush5, 62 * jj + 12 - 6, 62 * ii + 12 - 6, 56, 56)
-                g.FillRectangle(brush6, 62 * jj + 12, 62 * ii + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush5, TILE_STEP * jj + LEFT_MERGIN - 6, TILE_STEP * ii + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush6, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 pen = New Pen(Color.FromArgb(16, 36, 166))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 1, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 2, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + 2, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(13, 29, 139))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 1, 62 * ii + 12 - 6 + 56, 62 * jj + 12 - 6 + 56 + 1 - 1, 62 * ii + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 2, 62 * ii + 12 - 6 + 56 + 1, 62 * jj + 12 - 6 + 56 + 2 - 1, 62 * ii + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 2, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1)
                 Form1.PictureBox1.Refresh()
                 System.Threading.Thread.Sleep(100)
             Next
         Else
             For i = 1 To 4
-                g.FillRectangle(brush8, 62 * jj + 12, 62 * ii + 12, 56, 56)
-                g.FillRectangle(brush5, 62 * jj + 12 - 6, 62 * ii + 12 - 6, 56, 56)
-                g.FillRectangle(brush6, 62 * jj + 12, 62 * ii + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush5, TILE_STEP * jj + LEFT_MERGIN - 6, TILE_STEP * ii + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush6, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 Dim pen As Pen = New Pen(Color.FromArgb(17, 37, 167))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 1, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 2, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + 2, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(15, 31, 141))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 1, 62 * ii + 12 - 6 + 56, 62 * jj + 12 - 6 + 56 + 1 - 1, 62 * ii + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 2, 62 * ii + 12 - 6 + 56 + 1, 62 * jj + 12 - 6 + 56 + 2 - 1, 62 * ii + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 2, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1)
                 Form1.PictureBox1.Refresh()
 
                 System.Threading.Thread.Sleep(100)
 
-                g.FillRectangle(brush8, 62 * jj + 12, 62 * ii + 12, 56, 56)
-                g.FillRectangle(brush2, 62 * jj + 12 - 6, 62 * ii + 12 - 6, 56, 56)
-                g.FillRectangle(brush3, 62 * jj + 12, 62 * ii + 12, 56 - 6, 56 - 6)
+                g.FillRectangle(brush8, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush2, TILE_STEP * jj + LEFT_MERGIN - 6, TILE_STEP * ii + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
+                g.FillRectangle(brush3, TILE_STEP * jj + LEFT_MERGIN, TILE_STEP * ii + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
                 pen = New Pen(Color.FromArgb(221, 219, 219))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 1, 62 * jj + 12 - 6 + 56, 62 * ii + 12 - 6 + 56 + 1 - 1)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 2, 62 * jj + 12 - 6 + 56 + 1, 62 * ii + 12 - 6 + 56 + 2 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1 - 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + 2, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 2 - 1)
                 pen = New Pen(Color.FromArgb(162, 162, 162))
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 1, 62 * ii + 12 - 6 + 56, 62 * jj + 12 - 6 + 56 + 1 - 1, 62 * ii + 12 - 6 + 56)
-                g.DrawLine(pen, 62 * jj + 12 - 6 + 2, 62 * ii + 12 - 6 + 56 + 1, 62 * jj + 12 - 6 + 56 + 2 - 1, 62 * ii + 12 - 6 + 56 + 1)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 1 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE)
+                g.DrawLine(pen, TILE_STEP * jj + LEFT_MERGIN - 6 + 2, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1, TILE_STEP * jj + LEFT_MERGIN - 6 + TILE_SIZE + 2 - 1, TILE_STEP * ii + TOP_MERGIN - 6 + TILE_SIZE + 1)
                 Form1.PictureBox1.Refresh()
 
                 System.Threading.Thread.Sleep(100)
