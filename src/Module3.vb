@@ -47,8 +47,8 @@ Module Module3
         Dim brush9 As New SolidBrush(Color.FromArgb(210, 201, 192))
 
         Dim i, j As Integer
-        For j = 1 To 4
-            For i = 0 To 5 Step 5
+        For j = 1 To BOARD_SIZE
+            For i = 0 To SIZE_PLUS Step SIZE_PLUS
                 ' A cell at column i, row j sits at x = 62*i + 12, y = 62*j + 12. For i = j = 1
                 ' that is (74, 74). The 56×56 shadow goes there. The face is the same size shifted
                 ' 6 px up and left, to (68, 68). The 50×50 inner fill at (74, 74) leaves a 6 px
@@ -71,8 +71,8 @@ Module Module3
 
         ' In this loop i is the column running 1 to 4 and j picks the top or bottom frame row, the
         ' reverse of the first loop.
-        For i = 1 To 4
-            For j = 0 To 5 Step 5
+        For i = 1 To BOARD_SIZE
+            For j = 0 To SIZE_PLUS Step SIZE_PLUS
                 g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                 g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
                 g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
@@ -101,8 +101,8 @@ Module Module3
         Dim brush9 As New SolidBrush(Color.FromArgb(230, 220, 209))
 
         Dim i, j As Integer
-        For j = 1 To 4
-            For i = 1 To 4
+        For j = 1 To BOARD_SIZE
+            For i = 1 To BOARD_SIZE
                 Select Case bd(j, i, 0)
                     Case 0
                         ' An empty cell first covers the whole 62×62 pitch from the face corner.
@@ -169,11 +169,11 @@ Module Module3
 
         If humanOrComp = 1 Then
             For k = 1 To 5
-                For j = 0 To 5
-                    For i = 0 To 5
+                For j = 0 To SIZE_PLUS
+                    For i = 0 To SIZE_PLUS
                         ' bd is read at indices 0 to 5 in both board dimensions here, so it must
                         ' be sized to hold the frame ring around the 4×4 board, not just 1 to 4.
-                        If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= 4 And i = 0) Or (j >= 1 And j <= 4 And i = 5) Then
+                        If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= BOARD_SIZE And i = 0) Or (j >= 1 And j <= BOARD_SIZE And i = SIZE_PLUS) Then
                             g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
@@ -193,9 +193,9 @@ Module Module3
 
                 ' Each cycle ends with the tiles in the other side's colour. That is why the real
                 ' board is redrawn after the loop.
-                For j = 0 To 5
-                    For i = 0 To 5
-                        If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= 4 And i = 0) Or (j >= 1 And j <= 4 And i = 5) Then
+                For j = 0 To SIZE_PLUS
+                    For i = 0 To SIZE_PLUS
+                        If bd(j, i, 0) = humanOrComp Or (j >= 1 And j <= BOARD_SIZE And i = 0) Or (j >= 1 And j <= BOARD_SIZE And i = SIZE_PLUS) Then
                             g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
@@ -214,9 +214,9 @@ Module Module3
             Next
         Else
             For k = 1 To 5
-                For j = 0 To 5
-                    For i = 0 To 5
-                        If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= 4 And j = 0) Or (i >= 1 And i <= 4 And j = 5) Then
+                For j = 0 To SIZE_PLUS
+                    For i = 0 To SIZE_PLUS
+                        If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= BOARD_SIZE And j = 0) Or (i >= 1 And i <= BOARD_SIZE And j = SIZE_PLUS) Then
                             g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush5, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush6, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
@@ -232,9 +232,9 @@ Module Module3
                 Next
                 Form1.PictureBox1.Refresh()
                 System.Threading.Thread.Sleep(100)
-                For j = 0 To 5
-                    For i = 0 To 5
-                        If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= 4 And j = 0) Or (i >= 1 And i <= 4 And j = 5) Then
+                For j = 0 To SIZE_PLUS
+                    For i = 0 To SIZE_PLUS
+                        If bd(j, i, 0) = humanOrComp Or (i >= 1 And i <= BOARD_SIZE And j = 0) Or (i >= 1 And i <= BOARD_SIZE And j = SIZE_PLUS) Then
                             g.FillRectangle(brush8, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush2, TILE_STEP * i + LEFT_MERGIN - 6, TILE_STEP * j + TOP_MERGIN - 6, TILE_SIZE, TILE_SIZE)
                             g.FillRectangle(brush3, TILE_STEP * i + LEFT_MERGIN, TILE_STEP * j + TOP_MERGIN, TILE_SIZE - 6, TILE_SIZE - 6)
@@ -399,8 +399,8 @@ Module Module3
     Public Sub disp_board(ByVal depth As Integer)
         Form2.RichTextBox1.SelectionColor = Color.White
         Form2.RichTextBox1.AppendText(vbNewLine)
-        For j = 1 To 4
-            For i = 1 To 4
+        For j = 1 To BOARD_SIZE
+            For i = 1 To BOARD_SIZE
                 If bd(j, i, depth) = 2 Then
                     Form2.RichTextBox1.SelectionColor = Color.Blue
                 Else

@@ -10,12 +10,12 @@ Module Module5_先読み処理
         best_value = -1000
         Dim best_value1 As Integer
 
-        For mm = 1 To 4
-            For nn = 1 To 4
+        For mm = 1 To BOARD_SIZE
+            For nn = 1 To BOARD_SIZE
                 If bd(mm, nn, 0) = 0 Then
 
-                    For i = 1 To 4
-                        For j = 1 To 4
+                    For i = 1 To BOARD_SIZE
+                        For j = 1 To BOARD_SIZE
                             ' Layer 1 is rebuilt from layer 0 for each candidate, so one trial
                             ' move never leaks into the next.
                             bd(i, j, 1) = bd(i, j, 0)
@@ -63,12 +63,12 @@ Module Module5_先読み処理
         Dim best_value1 As Integer
         '何処においても負けの場合でも、少しでも長い手を打つ
         Dim notall0 As Integer = 1
-        For mm = 1 To 4
-            For nn = 1 To 4
+        For mm = 1 To BOARD_SIZE
+            For nn = 1 To BOARD_SIZE
                 If bd(mm, nn, 0) = 0 Then
 
-                    For i = 1 To 4
-                        For j = 1 To 4
+                    For i = 1 To BOARD_SIZE
+                        For j = 1 To BOARD_SIZE
                             bd(i, j, 1) = bd(i, j, 0)
                         Next j
                     Next i
@@ -135,8 +135,8 @@ Module Module5_先読み処理
         Dim mdcount As Integer = 0
         Dim node_count As Integer = 0
 
-        For mm = 1 To 4
-            For nn = 1 To 4
+        For mm = 1 To BOARD_SIZE
+            For nn = 1 To BOARD_SIZE
                 ' Counts every square, occupied or not, so the progress scale advances 1 to 16.
                 ' timeScale(0) clears it at the end.
                 node_count = node_count + 1
@@ -168,8 +168,8 @@ Module Module5_先読み処理
                     If rev_pattern(nn, mm) = 1 Then
                         best_value1 = 0
                     Else
-                        For i = 1 To 4
-                            For j = 1 To 4
+                        For i = 1 To BOARD_SIZE
+                            For j = 1 To BOARD_SIZE
                                 bd(i, j, 1) = bd(i, j, 0)
                             Next j
                         Next i

@@ -50,8 +50,8 @@ Module Module6_記憶処理
         '反対向きの盤に変換して検索
         Dim i As Integer
         Dim j As Integer
-        Dim a(4, 4) As Integer
-        Dim b(4, 4) As Integer
+        Dim a(BOARD_SIZE, BOARD_SIZE) As Integer
+        Dim b(BOARD_SIZE, BOARD_SIZE) As Integer
         If mem_count = 0 Then
             mm_pos = 0
             nn_pos = 0
@@ -59,27 +59,27 @@ Module Module6_記憶処理
         End If
 
 
-        For j = 1 To 4
-            For i = 1 To 4
+        For j = 1 To BOARD_SIZE
+            For i = 1 To BOARD_SIZE
                 a(j, i) = bd(j, i, 0)
             Next i
         Next j
 
         ' Swaps the colours and transposes the board in one pass, so that the opponent's position
         ' can be looked up as if it were ours.
-        For j = 1 To 4
-            For i = 1 To 4
+        For j = 1 To BOARD_SIZE
+            For i = 1 To BOARD_SIZE
                 If a(i, j) = 1 Then b(j, i) = 2
                 If a(i, j) = 2 Then b(j, i) = 1
                 If a(i, j) = 0 Then b(j, i) = 0
             Next i
         Next j
 
-        For m = 1 To 4
-            For n = 1 To 4
+        For m = 1 To BOARD_SIZE
+            For n = 1 To BOARD_SIZE
                 rev_pattern(m, n) = 0
-                For j = 1 To 4
-                    For i = 1 To 4
+                For j = 1 To BOARD_SIZE
+                    For i = 1 To BOARD_SIZE
                         ' The board is reloaded from b before each trial. This removes the stone
                         ' placed by the previous trial and anything remove_comp changed.
                         bd(j, i, 0) = b(j, i)
@@ -124,8 +124,8 @@ Module Module6_記憶処理
         nn_pos = 0
 1:
         '盤を戻す
-        For j = 1 To 4
-            For i = 1 To 4
+        For j = 1 To BOARD_SIZE
+            For i = 1 To BOARD_SIZE
                 bd(j, i, 0) = a(j, i)
             Next i
         Next j
@@ -262,7 +262,7 @@ Module Module6_記憶処理
         Dim i As Integer
         Dim j As Integer
         Dim s As String
-        Dim x(4, 4) As Integer '既知の形
+        Dim x(BOARD_SIZE, BOARD_SIZE) As Integer '既知の形
         Dim norm(4) As Integer
         Dim rev(4) As Integer
         Dim old_inhibit As Integer
@@ -291,8 +291,8 @@ Module Module6_記憶処理
             ' Digits come out lowest first, so x holds the stored shape turned 180 degrees. A
             ' 180-degree turn does not change whether a shape is mirror-symmetric, so the two
             ' checks below still hold.
-            For i = 1 To 4
-                For j = 1 To 4
+            For i = 1 To BOARD_SIZE
+                For j = 1 To BOARD_SIZE
                     a = b Mod 4
                     b = b \ 4
                     x(i, j) = a
@@ -305,8 +305,8 @@ Module Module6_記憶処理
 
 
             e = 0
-            For i = 1 To 4
-                For j = 1 To Int(4 / 2) '16除算
+            For i = 1 To BOARD_SIZE
+                For j = 1 To Int(BOARD_SIZE / 2) '16除算
                     If x(i, j) <> x(i, 4 - j + 1) Then GoTo 2
                 Next
             Next
@@ -317,8 +317,8 @@ Module Module6_記憶処理
             rev(1) = 4 - rev(0) + 1
 2:
             f = 0
-            For j = 1 To 4
-                For i = 1 To Int(4 / 2) '16除算
+            For j = 1 To BOARD_SIZE
+                For i = 1 To Int(BOARD_SIZE / 2) '16除算
                     If x(i, j) <> x(4 - i + 1, j) Then GoTo 3
                 Next
             Next
@@ -499,16 +499,16 @@ Module Module6_記憶処理
         Select Case ptn_type
             Case 0
                 n = 15
-                For i = 1 To 4
-                    For j = 1 To 4
+                For i = 1 To BOARD_SIZE
+                    For j = 1 To BOARD_SIZE
                         inhibit_num = inhibit_num + inh_matrix(i, j) * 2 ^ n
                         n = n - 1
                     Next
                 Next
             Case 1
                 n = 15
-                For i = 1 To 4
-                    For j = 4 To 1 Step -1
+                For i = 1 To BOARD_SIZE
+                    For j = BOARD_SIZE To 1 Step -1
                         inhibit_num = inhibit_num + inh_matrix(i, j) * 2 ^ n
                         n = n - 1
                     Next
@@ -516,8 +516,8 @@ Module Module6_記憶処理
 
             Case 2
                 n = 15
-                For i = 4 To 1 Step -1
-                    For j = 1 To 4
+                For i = BOARD_SIZE To 1 Step -1
+                    For j = 1 To BOARD_SIZE
                         inhibit_num = inhibit_num + inh_matrix(i, j) * 2 ^ n
                         n = n - 1
                     Next
@@ -526,8 +526,8 @@ Module Module6_記憶処理
             Case 3
 
                 n = 15
-                For i = 4 To 1 Step -1
-                    For j = 4 To 1 Step -1
+                For i = BOARD_SIZE To 1 Step -1
+                    For j = BOARD_SIZE To 1 Step -1
                         inhibit_num = inhibit_num + inh_matrix(i, j) * 2 ^ n
                         n = n - 1
                     Next
@@ -576,8 +576,8 @@ Module Module6_記憶処理
 
         ptn(0) = 0
         n = 15
-        For i = 1 To 4
-            For j = 1 To 4
+        For i = 1 To BOARD_SIZE
+            For j = 1 To BOARD_SIZE
                 ptn(0) = ptn(0) + bd(i, j, 0) * 4 ^ n
                 n = n - 1
             Next
@@ -585,8 +585,8 @@ Module Module6_記憶処理
 
         ptn(1) = 0
         n = 15
-        For i = 1 To 4
-            For j = 4 To 1 Step -1
+        For i = 1 To BOARD_SIZE
+            For j = BOARD_SIZE To 1 Step -1
                 ptn(1) = ptn(1) + bd(i, j, 0) * 4 ^ n
                 n = n - 1
             Next
@@ -594,8 +594,8 @@ Module Module6_記憶処理
 
         ptn(2) = 0
         n = 15
-        For i = 4 To 1 Step -1
-            For j = 1 To 4
+        For i = BOARD_SIZE To 1 Step -1
+            For j = 1 To BOARD_SIZE
                 ptn(2) = ptn(2) + bd(i, j, 0) * 4 ^ n
                 n = n - 1
             Next
@@ -603,8 +603,8 @@ Module Module6_記憶処理
 
         ptn(3) = 0
         n = 15
-        For i = 4 To 1 Step -1
-            For j = 4 To 1 Step -1
+        For i = BOARD_SIZE To 1 Step -1
+            For j = BOARD_SIZE To 1 Step -1
                 ptn(3) = ptn(3) + bd(i, j, 0) * 4 ^ n
                 n = n - 1
             Next
@@ -624,21 +624,21 @@ Module Module6_記憶処理
         Dim i As Integer
         Dim j As Integer
         Dim x As Integer
-        Dim y(4, 4) As Integer
+        Dim y(BOARD_SIZE, BOARD_SIZE) As Integer
         If examine_flag = 1 Then
             Exit Sub
         End If
 
-        For n = 1 To 4
-            For m = 1 To 4
+        For n = 1 To BOARD_SIZE
+            For m = 1 To BOARD_SIZE
                 y(n, m) = bd(n, m, 0)
             Next m
         Next n
 
         ' The board is stored swapped in colour and transposed, as in reverse_search, so the
         ' opponent's move can be looked up.
-        For n = 1 To 4 '白と黒を入れ換えた形にする。
-            For m = 1 To 4
+        For n = 1 To BOARD_SIZE '白と黒を入れ換えた形にする。
+            For m = 1 To BOARD_SIZE
                 x = y(n, m)
                 j = 0
                 If x = 1 Then j = 2
@@ -665,8 +665,8 @@ Module Module6_記憶処理
         j = mm_pos
         mm_pos = nn_pos
         nn_pos = j
-        For n = 1 To 4 '  盤を元に戻す
-            For m = 1 To 4
+        For n = 1 To BOARD_SIZE '  盤を元に戻す
+            For m = 1 To BOARD_SIZE
                 bd(n, m, 0) = y(n, m)
             Next m
         Next n
@@ -693,8 +693,8 @@ Module Module6_記憶処理
             coloringNum = 7
             Exit Sub
         End If
-        For i = 1 To 4
-            For j = 1 To 4
+        For i = 1 To BOARD_SIZE
+            For j = 1 To BOARD_SIZE
                 ' Occupied cells count as blocked and empty cells as free.
                 If bd(i, j, 0) <> 0 Then '黒or白があれば禁止点になる
                     inh_matrix(i, j) = 1
