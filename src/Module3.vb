@@ -165,7 +165,7 @@ Module Module3
         Dim brush8 As New SolidBrush(Color.FromArgb(124, 128, 157))    'grayish blue
         Dim brush9 As New SolidBrush(Color.FromArgb(210, 201, 192))
 
-        Dim i, j, k As Object
+        Dim i, j, k As Integer
 
         If humanOrComp = 1 Then
             For k = 1 To 5

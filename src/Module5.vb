@@ -188,7 +188,7 @@ Module Module5_先読み処理
                     If best_value1 > 0 Then
                         mm_pos = mm
                         nn_pos = nn
-                        Dim backup As Object
+                        Dim backup As Integer
                         ' coloringNum is saved and restored so only this log line is highlighted.
                         backup = coloringNum
                         coloringNum = 6
@@ -253,7 +253,7 @@ Module Module5_先読み処理
         get_best_pos()
 
         If best_value > 0 Then
-            Dim backup As Object
+            Dim backup As Integer
             backup = coloringNum
             coloringNum = 6
             addLogData(":必勝手発見")
@@ -268,7 +268,7 @@ Module Module5_先読み処理
                 End If
             End If
         ElseIf best_value < 0 Then
-            Dim backup As Object
+            Dim backup As Integer
             backup = coloringNum
             coloringNum = 6
             addLogData(" 必敗")
