@@ -4,11 +4,11 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Line As String = System.Diagnostics.Process.GetCurrentProcess().ProcessName
+        Dim processName As String = System.Diagnostics.Process.GetCurrentProcess().ProcessName
 
         ' Another copy is running if more than one process has this process's name. End stops the
         ' program at once, before any board or memory setup.
-        If System.Diagnostics.Process.GetProcessesByName(Line).Length > 1 Then 'これが基本['.ProcessNameで、自分の名前を取得する]
+        If System.Diagnostics.Process.GetProcessesByName(processName).Length > 1 Then 'これが基本['.ProcessNameで、自分の名前を取得する]
             MessageBox.Show("tlwin4 はすでに起動しています　", "4x4 TileGame", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End
         End If
@@ -169,16 +169,12 @@ COMP_TURN:
         If m >= 74 And m <= 130 Then key_nn = 1
         If m >= 136 And m <= 192 Then key_nn = 2
         If m >= 198 And m <= 254 Then key_nn = 3
-        If True Then
-            If m >= 260 And m <= 316 Then key_nn = 4
-        End If
+        If m >= 260 And m <= 316 Then key_nn = 4
 
         If n >= 74 And n <= 130 Then key_mm = 1
         If n >= 136 And n <= 192 Then key_mm = 2
         If n >= 198 And n <= 254 Then key_mm = 3
-        If True Then
-            If n >= 260 And n <= 316 Then key_mm = 4
-        End If
+        If n >= 260 And n <= 316 Then key_mm = 4
 
         ' A click outside the cells or on an occupied cell is ignored. Board values are 0 for
         ' empty, 1 for human and 2 for computer.
