@@ -28,11 +28,11 @@ Partial Class form3
         Me.rbnShowLogYes = New System.Windows.Forms.RadioButton
         Me.btnOk = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.rbnDepth6 = New System.Windows.Forms.RadioButton
+        Me.rbnLevel4 = New System.Windows.Forms.RadioButton
         Me.Button1 = New System.Windows.Forms.Button
-        Me.rbnDepth4 = New System.Windows.Forms.RadioButton
-        Me.rbnDepth3 = New System.Windows.Forms.RadioButton
-        Me.rbnDepth5 = New System.Windows.Forms.RadioButton
+        Me.rbnLevel2 = New System.Windows.Forms.RadioButton
+        Me.rbnLevel1 = New System.Windows.Forms.RadioButton
+        Me.rbnLevel3 = New System.Windows.Forms.RadioButton
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.btnCombine = New System.Windows.Forms.Button
         Me.Label3 = New System.Windows.Forms.Label
@@ -96,11 +96,11 @@ Partial Class form3
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.rbnDepth6)
+        Me.GroupBox2.Controls.Add(Me.rbnLevel4)
         Me.GroupBox2.Controls.Add(Me.Button1)
-        Me.GroupBox2.Controls.Add(Me.rbnDepth4)
-        Me.GroupBox2.Controls.Add(Me.rbnDepth3)
-        Me.GroupBox2.Controls.Add(Me.rbnDepth5)
+        Me.GroupBox2.Controls.Add(Me.rbnLevel2)
+        Me.GroupBox2.Controls.Add(Me.rbnLevel1)
+        Me.GroupBox2.Controls.Add(Me.rbnLevel3)
         Me.GroupBox2.Location = New System.Drawing.Point(12, 12)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(323, 68)
@@ -108,16 +108,16 @@ Partial Class form3
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "先読みの深さ"
         '
-        'rbnDepth6
+        'rbnLevel4
         '
-        Me.rbnDepth6.AutoSize = True
-        Me.rbnDepth6.Location = New System.Drawing.Point(233, 18)
-        Me.rbnDepth6.Name = "rbnDepth6"
-        Me.rbnDepth6.Size = New System.Drawing.Size(60, 16)
-        Me.rbnDepth6.TabIndex = 5
-        Me.rbnDepth6.TabStop = True
-        Me.rbnDepth6.Text = "レベル４"
-        Me.rbnDepth6.UseVisualStyleBackColor = True
+        Me.rbnLevel4.AutoSize = True
+        Me.rbnLevel4.Location = New System.Drawing.Point(233, 18)
+        Me.rbnLevel4.Name = "rbnLevel4"
+        Me.rbnLevel4.Size = New System.Drawing.Size(60, 16)
+        Me.rbnLevel4.TabIndex = 5
+        Me.rbnLevel4.TabStop = True
+        Me.rbnLevel4.Text = "レベル４"
+        Me.rbnLevel4.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -129,38 +129,38 @@ Partial Class form3
         Me.Button1.Text = "レベルと先読みの深さについて"
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'rbnDepth4
+        'rbnLevel2
         '
-        Me.rbnDepth4.AutoSize = True
-        Me.rbnDepth4.Location = New System.Drawing.Point(91, 18)
-        Me.rbnDepth4.Name = "rbnDepth4"
-        Me.rbnDepth4.Size = New System.Drawing.Size(60, 16)
-        Me.rbnDepth4.TabIndex = 2
-        Me.rbnDepth4.TabStop = True
-        Me.rbnDepth4.Text = "レベル２"
-        Me.rbnDepth4.UseVisualStyleBackColor = True
+        Me.rbnLevel2.AutoSize = True
+        Me.rbnLevel2.Location = New System.Drawing.Point(91, 18)
+        Me.rbnLevel2.Name = "rbnLevel2"
+        Me.rbnLevel2.Size = New System.Drawing.Size(60, 16)
+        Me.rbnLevel2.TabIndex = 2
+        Me.rbnLevel2.TabStop = True
+        Me.rbnLevel2.Text = "レベル２"
+        Me.rbnLevel2.UseVisualStyleBackColor = True
         '
-        'rbnDepth3
+        'rbnLevel1
         '
-        Me.rbnDepth3.AutoSize = True
-        Me.rbnDepth3.Location = New System.Drawing.Point(19, 18)
-        Me.rbnDepth3.Name = "rbnDepth3"
-        Me.rbnDepth3.Size = New System.Drawing.Size(60, 16)
-        Me.rbnDepth3.TabIndex = 1
-        Me.rbnDepth3.TabStop = True
-        Me.rbnDepth3.Text = "レベル１"
-        Me.rbnDepth3.UseVisualStyleBackColor = True
+        Me.rbnLevel1.AutoSize = True
+        Me.rbnLevel1.Location = New System.Drawing.Point(19, 18)
+        Me.rbnLevel1.Name = "rbnLevel1"
+        Me.rbnLevel1.Size = New System.Drawing.Size(60, 16)
+        Me.rbnLevel1.TabIndex = 1
+        Me.rbnLevel1.TabStop = True
+        Me.rbnLevel1.Text = "レベル１"
+        Me.rbnLevel1.UseVisualStyleBackColor = True
         '
-        'rbnDepth5
+        'rbnLevel3
         '
-        Me.rbnDepth5.AutoSize = True
-        Me.rbnDepth5.Location = New System.Drawing.Point(163, 18)
-        Me.rbnDepth5.Name = "rbnDepth5"
-        Me.rbnDepth5.Size = New System.Drawing.Size(60, 16)
-        Me.rbnDepth5.TabIndex = 0
-        Me.rbnDepth5.TabStop = True
-        Me.rbnDepth5.Text = "レベル３"
-        Me.rbnDepth5.UseVisualStyleBackColor = True
+        Me.rbnLevel3.AutoSize = True
+        Me.rbnLevel3.Location = New System.Drawing.Point(163, 18)
+        Me.rbnLevel3.Name = "rbnLevel3"
+        Me.rbnLevel3.Size = New System.Drawing.Size(60, 16)
+        Me.rbnLevel3.TabIndex = 0
+        Me.rbnLevel3.TabStop = True
+        Me.rbnLevel3.Text = "レベル３"
+        Me.rbnLevel3.UseVisualStyleBackColor = True
         '
         'GroupBox3
         '
@@ -319,16 +319,16 @@ Partial Class form3
     Friend WithEvents rbnShowLogYes As System.Windows.Forms.RadioButton
     Friend WithEvents btnOk As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents rbnDepth4 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbnDepth3 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbnDepth5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbnLevel2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbnLevel1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbnLevel3 As System.Windows.Forms.RadioButton
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents btnCombine As System.Windows.Forms.Button
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents rbnDepth6 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbnLevel4 As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents btnReset As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -16,14 +16,14 @@ Public Class form3
             rbnShowLogNo.Checked = True
         End If
 
-        rbnDepth5.Checked = False
-        rbnDepth3.Checked = False
-        rbnDepth4.Checked = False
+        rbnLevel3.Checked = False
+        rbnLevel1.Checked = False
+        rbnLevel2.Checked = False
 
-        If searchDepth = 1 Then rbnDepth3.Checked = True
-        If searchDepth = 2 Then rbnDepth4.Checked = True
-        If searchDepth = 3 Then rbnDepth5.Checked = True
-        If searchDepth = 4 Then rbnDepth6.Checked = True
+        If searchDepth = 1 Then rbnLevel1.Checked = True
+        If searchDepth = 2 Then rbnLevel2.Checked = True
+        If searchDepth = 3 Then rbnLevel3.Checked = True
+        If searchDepth = 4 Then rbnLevel4.Checked = True
 
         rbnAlwaysRandomTrue.Checked = False
         rbnAlwaysRandomFalse.Checked = False
@@ -61,12 +61,10 @@ Public Class form3
             Form2.Hide()
         End If
 
-        ' The control names do not match the stored value: rbnDepth3 stores 1 and rbnDepth6 stores
-        ' 4.
-        If rbnDepth3.Checked = True Then searchDepth = 1
-        If rbnDepth4.Checked = True Then searchDepth = 2
-        If rbnDepth5.Checked = True Then searchDepth = 3
-        If rbnDepth6.Checked = True Then searchDepth = 4
+        If rbnLevel1.Checked = True Then searchDepth = 1
+        If rbnLevel2.Checked = True Then searchDepth = 2
+        If rbnLevel3.Checked = True Then searchDepth = 3
+        If rbnLevel4.Checked = True Then searchDepth = 4
         set_max_depth_list(searchDepth)
 
 
