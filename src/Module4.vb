@@ -140,11 +140,11 @@ Module Module4_ファイル操作
                         str1 = fileRead.ReadLine().ToString
                         ' A line without a space gives 0 here, Left then throws, and the Catch
                         ' resets everything.
-                        Dim ruu As Integer = InStr(str1, " ")
-                        Dim ruu2 As Integer = InStr(ruu + 1, str1, " ")
-                        mem_pattern(i) = CLng("&h" + Left(str1, ruu - 1))
-                        mem_inhibit(i) = Val("&h" + Mid(str1, ruu + 1, ruu2 - ruu))
-                        mem_winhit(i) = Val(Mid(str1, ruu2 + 1))
+                        Dim space1 As Integer = InStr(str1, " ")
+                        Dim space2 As Integer = InStr(space1 + 1, str1, " ")
+                        mem_pattern(i) = CLng("&h" + Left(str1, space1 - 1))
+                        mem_inhibit(i) = Val("&h" + Mid(str1, space1 + 1, space2 - space1))
+                        mem_winhit(i) = Val(Mid(str1, space2 + 1))
                     Next
                 End If
                 coloringNum = 6
@@ -244,11 +244,11 @@ Module Module4_ファイル操作
                 If guest_mem_count > 0 Then
                     For i = 0 To guest_mem_count - 1
                         str1 = fileRead.ReadLine().ToString
-                        Dim ruu As Integer = InStr(str1, " ")
-                        Dim ruu2 As Integer = InStr(ruu + 1, str1, " ")
-                        guest_mem_pattern(i) = CLng("&h" + Left(str1, ruu - 1))
-                        guest_mem_inhibit(i) = Val("&h" + Mid(str1, ruu + 1, ruu2 - ruu))
-                        guest_mem_winhit(i) = Val(Mid(str1, ruu2 + 1))
+                        Dim space1 As Integer = InStr(str1, " ")
+                        Dim space2 As Integer = InStr(space1 + 1, str1, " ")
+                        guest_mem_pattern(i) = CLng("&h" + Left(str1, space1 - 1))
+                        guest_mem_inhibit(i) = Val("&h" + Mid(str1, space1 + 1, space2 - space1))
+                        guest_mem_winhit(i) = Val(Mid(str1, space2 + 1))
                     Next
                 End If
                 returnYesNo = 1
