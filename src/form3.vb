@@ -92,7 +92,7 @@ Public Class form3
         Dim ofd As New OpenFileDialog()
         Dim s As Form4
         Dim i As Integer, j As Integer, found As Boolean, inc As Integer, old_k As Integer
-        Dim AppPath As String, added_count As Integer, inhibit_kyu As Integer
+        Dim AppPath As String, added_count As Integer, new_mem_count As Integer
 
         AppPath = GetAppPath()
         ' AppPath needs a trailing backslash so the file name appended to it forms a valid path.
@@ -160,9 +160,9 @@ Public Class form3
 
 
         added_count = 0
-        ' inhibit_kyu is the running entry count, and new patterns go at index inhibit_kyu - 1.
+        ' new_mem_count is the running entry count, and new patterns go at index new_mem_count - 1.
         ' The mem_ arrays must have room for mem_count + guest_mem_count entries.
-        inhibit_kyu = mem_count
+        new_mem_count = mem_count
 
         If guest_mem_count > 0 Then
             '        最初は親機側で調べる
@@ -184,21 +184,21 @@ Public Class form3
                     End If
                 Next j
                 If found = False Then
-                    inhibit_kyu = inhibit_kyu + 1
-                    mem_pattern(inhibit_kyu - 1) = guest_mem_pattern(i)
-                    mem_inhibit(inhibit_kyu - 1) = guest_mem_inhibit(i)
+                    new_mem_count = new_mem_count + 1
+                    mem_pattern(new_mem_count - 1) = guest_mem_pattern(i)
+                    mem_inhibit(new_mem_count - 1) = guest_mem_inhibit(i)
                     ' mem_winhit is copied only for new patterns; matched patterns keep their own
                     ' value.
-                    mem_winhit(inhibit_kyu - 1) = guest_mem_winhit(i)
+                    mem_winhit(new_mem_count - 1) = guest_mem_winhit(i)
                 End If
             Next i
         End If
 
         ' inc is the number of appended patterns; added_count counts only matched patterns whose
         ' bits changed.
-        inc = inhibit_kyu - mem_count
+        inc = new_mem_count - mem_count
         ' Setting mem_count after the loop keeps the inner search limited to the old entries.
-        mem_count = inhibit_kyu
+        mem_count = new_mem_count
 
         coloringNum = 6
         addLogData("")
